@@ -148,11 +148,11 @@ Public Class Form1
         Me.SaveFileDialog1.Filter = "Batch files (*.bat)|*.bat"
         If (SaveFileDialog1.ShowDialog() = DialogResult.OK) Then
             ' FileMode.Create overwrites an existing file of the same name.
-            Dim File As New System.IO.FileStream(Me.SaveFileDialog1.FileName, System.IO.FileMode.Create, System.IO.FileAccess.Write)
-            Dim Writer As New System.IO.StreamWriter(File)
             Try
-                Writer.Write(Me.TextBox1.Text)
-                Writer.Close()
+                Using File As New System.IO.FileStream(Me.SaveFileDialog1.FileName, System.IO.FileMode.Create, System.IO.FileAccess.Write), Writer As New System.IO.StreamWriter(File)
+                    Writer.Write(Me.TextBox1.Text)
+                    Writer.Close()
+                End Using
                 MsgBox(Chr(34) & Me.SaveFileDialog1.FileName & Chr(34) & " has been Saved.", , "Save .Bat File")
                 ' Run and Edit use SaveFileDialog1.FileName, so they are enabled only after a save
                 ' succeeds.

@@ -146,6 +146,16 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub SaveToALockedFileShowsTheErrorAndKeepsEditAndRunDisabled()
+        Using Lock As New FileStream(Path.Combine(Dir, "Output.bat"), FileMode.Create, FileAccess.Write, FileShare.None)
+            Save()
+        End Using
+        Assert.Contains("Sharing violation on path " & Path.Combine(Dir, "Output.bat"), Shown.Last())
+        Assert.DoesNotContain(Shown, Function(s) s.Contains("has been Saved."))
+        Assert.False(Form.Button2.Enabled Or Form.Button3.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub SaveCancelledWritesNothingAndKeepsEditAndRunDisabled()
         Form.Button9.PerformClick()
         Answering(AddressOf Form.Button1.PerformClick)
