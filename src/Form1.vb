@@ -45,7 +45,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteItem.Click
+    Private Sub DeleteItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteItem.Click
         ' This clears the list only; the generated text stays.
         Me.ListBox1.Items.Clear()
     End Sub
@@ -98,7 +98,7 @@ Public Class Form1
         ' Saving is enabled even when the generated text is empty.
         Me.Button1.Enabled = True
     End Sub
-    Private Sub Button8_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         Application.Exit()
     End Sub
 
@@ -106,7 +106,7 @@ Public Class Form1
         ShowVersionDetails()
     End Sub
 
-    Private Sub RadioButton4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioCall.CheckedChanged
+    Private Sub RadioCall_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioCall.CheckedChanged
         CodeType = 5
     End Sub
 
@@ -143,7 +143,7 @@ Public Class Form1
         CodeType = 9
     End Sub
 
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Me.SaveFileDialog1.FileName = "Output"
         Me.SaveFileDialog1.Filter = "Batch files (*.bat)|*.bat"
         If (SaveFileDialog1.ShowDialog() = DialogResult.OK) Then
