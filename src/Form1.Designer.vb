@@ -44,7 +44,7 @@ Partial Class Form1
     Friend WithEvents Button3 As System.Windows.Forms.Button
     Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
-    Friend WithEvents RadioButton1 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioRd As System.Windows.Forms.RadioButton
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Form1))
@@ -74,7 +74,7 @@ Partial Class Form1
         Me.MenuItem3 = New System.Windows.Forms.MenuItem
         Me.Button3 = New System.Windows.Forms.Button
         Me.CheckBox1 = New System.Windows.Forms.CheckBox
-        Me.RadioButton1 = New System.Windows.Forms.RadioButton
+        Me.RadioRd = New System.Windows.Forms.RadioButton
         Me.PictureBox1 = New System.Windows.Forms.PictureBox
         Me.Panel1.SuspendLayout()
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -287,13 +287,13 @@ Partial Class Form1
         Me.CheckBox1.TabIndex = 29
         Me.CheckBox1.Text = "Pro Code"
         '
-        'RadioButton1
+        'RadioRd
         '
-        Me.RadioButton1.Location = New System.Drawing.Point(280, 368)
-        Me.RadioButton1.Name = "RadioButton1"
-        Me.RadioButton1.Size = New System.Drawing.Size(40, 24)
-        Me.RadioButton1.TabIndex = 30
-        Me.RadioButton1.Text = "Rd"
+        Me.RadioRd.Location = New System.Drawing.Point(280, 368)
+        Me.RadioRd.Name = "RadioRd"
+        Me.RadioRd.Size = New System.Drawing.Size(40, 24)
+        Me.RadioRd.TabIndex = 30
+        Me.RadioRd.Text = "Rd"
         '
         'PictureBox1
         '
@@ -309,7 +309,7 @@ Partial Class Form1
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.ClientSize = New System.Drawing.Size(848, 670)
         Me.Controls.Add(Me.PictureBox1)
-        Me.Controls.Add(Me.RadioButton1)
+        Me.Controls.Add(Me.RadioRd)
         Me.Controls.Add(Me.CheckBox1)
         Me.Controls.Add(Me.Button3)
         Me.Controls.Add(Me.Button2)

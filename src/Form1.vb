@@ -194,7 +194,7 @@ Public Class Form1
         ProCode = 1 - ProCode
     End Sub
 
-    Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
+    Private Sub RadioRd_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioRd.CheckedChanged
         CodeType = 4
     End Sub
 End Class

@@ -112,7 +112,7 @@ Public Class JobTests
         Drop(New DataObject(DataFormats.FileDrop, {FilePath, FolderPath}))
         Dim Lines As New Dictionary(Of RadioButton, String) From {
             {Form.RadioRen, "Ren ""{0}"" ""Filename.ext"""}, {Form.RadioDel, "Del ""{0}"""},
-            {Form.RadioButton1, "Rd ""{0}"""}, {Form.RadioCall, "Call ""{0}"""},
+            {Form.RadioRd, "Rd ""{0}"""}, {Form.RadioCall, "Call ""{0}"""},
             {Form.RadioStart, "Start """" /d""{0}"" ""Filename.ext"""}, {Form.RadioNote, "Notepad ""{0}"""},
             {Form.RadioQuotes, """{0}"""}, {Form.RadioRaw, "{0}"}, {Form.RadioCopy, "Copy ""{0}"" ""Filename.ext"""}}
         For Each Operation In Lines
