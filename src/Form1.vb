@@ -71,23 +71,23 @@ Public Class Form1
                 Case 1
                     ' "Filename.ext" is a placeholder the user must edit; Rename and Start emit it
                     ' too.
-                    TextBox1.Text = TextBox1.Text & "Copy " & Chr(34) & ListBox1.Items(i - 1) & Chr(34) & " " & Chr(34) & "Filename.ext" & Chr(34) & vbCrLf
+                    TextBox1.Text = TextBox1.Text & "Copy " & ControlChars.Quote & ListBox1.Items(i - 1) & ControlChars.Quote & " " & ControlChars.Quote & "Filename.ext" & ControlChars.Quote & vbCrLf
                 Case 2
-                    TextBox1.Text = TextBox1.Text & "Ren " & Chr(34) & ListBox1.Items(i - 1) & Chr(34) & " " & Chr(34) & "Filename.ext" & Chr(34) & vbCrLf
+                    TextBox1.Text = TextBox1.Text & "Ren " & ControlChars.Quote & ListBox1.Items(i - 1) & ControlChars.Quote & " " & ControlChars.Quote & "Filename.ext" & ControlChars.Quote & vbCrLf
                 Case 3
-                    TextBox1.Text = TextBox1.Text & "Del " & Chr(34) & ListBox1.Items(i - 1) & Chr(34) & vbCrLf
+                    TextBox1.Text = TextBox1.Text & "Del " & ControlChars.Quote & ListBox1.Items(i - 1) & ControlChars.Quote & vbCrLf
                 Case 4
-                    TextBox1.Text = TextBox1.Text & "Rd " & Chr(34) & ListBox1.Items(i - 1) & Chr(34) & vbCrLf
+                    TextBox1.Text = TextBox1.Text & "Rd " & ControlChars.Quote & ListBox1.Items(i - 1) & ControlChars.Quote & vbCrLf
                 Case 5
-                    TextBox1.Text = TextBox1.Text & "Call " & Chr(34) & ListBox1.Items(i - 1) & Chr(34) & vbCrLf
+                    TextBox1.Text = TextBox1.Text & "Call " & ControlChars.Quote & ListBox1.Items(i - 1) & ControlChars.Quote & vbCrLf
                 Case 6
                     ' The empty quoted pair is the window title, so the quoted path after /d is
                     ' taken as the start folder rather than as a title.
-                    TextBox1.Text = TextBox1.Text & "Start " & Chr(34) & Chr(34) & " /d" & Chr(34) & ListBox1.Items(i - 1) & Chr(34) & " " & Chr(34) & "Filename.ext" & Chr(34) & vbCrLf
+                    TextBox1.Text = TextBox1.Text & "Start " & ControlChars.Quote & ControlChars.Quote & " /d" & ControlChars.Quote & ListBox1.Items(i - 1) & ControlChars.Quote & " " & ControlChars.Quote & "Filename.ext" & ControlChars.Quote & vbCrLf
                 Case 7
-                    TextBox1.Text = TextBox1.Text & "Notepad " & Chr(34) & ListBox1.Items(i - 1) & Chr(34) & vbCrLf
+                    TextBox1.Text = TextBox1.Text & "Notepad " & ControlChars.Quote & ListBox1.Items(i - 1) & ControlChars.Quote & vbCrLf
                 Case 8
-                    TextBox1.Text = TextBox1.Text & Chr(34) & ListBox1.Items(i - 1) & Chr(34) & vbCrLf
+                    TextBox1.Text = TextBox1.Text & ControlChars.Quote & ListBox1.Items(i - 1) & ControlChars.Quote & vbCrLf
                 Case 9
                     TextBox1.Text = TextBox1.Text & ListBox1.Items(i - 1) & vbCrLf
             End Select
@@ -153,7 +153,7 @@ Public Class Form1
                     Writer.Write(Me.TextBox1.Text)
                     Writer.Close()
                 End Using
-                MsgBox(Chr(34) & Me.SaveFileDialog1.FileName & Chr(34) & " has been Saved.", , "Save .Bat File")
+                MsgBox(ControlChars.Quote & Me.SaveFileDialog1.FileName & ControlChars.Quote & " has been Saved.", , "Save .Bat File")
                 ' Run and Edit use SaveFileDialog1.FileName, so they are enabled only after a save
                 ' succeeds.
                 Me.Button2.Enabled = True
