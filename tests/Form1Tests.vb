@@ -1,8 +1,8 @@
 ''' <summary>
-''' One test a job of shared/jobs.md, each through Form1 as the program creates and shows it,
-''' then the rules and branches that those jobs rest on.
+''' One test for each thing a user does with the program, each through Form1 as the program
+''' creates and shows it, then the rules and branches that those rest on.
 ''' </summary>
-Public Class JobTests
+Public Class Form1Tests
     Implements IDisposable
 
     Const Header As String = "@Echo Off" & vbCrLf & "Echo (C)2009 Drag 'N' Code v1.4 - Auto Generated Batch Code" & vbCrLf & "Echo." & vbCrLf & "Echo Press CTRL+C to abort or" & vbCrLf & "Pause" & vbCrLf
