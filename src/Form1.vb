@@ -151,7 +151,6 @@ Public Class Form1
             Try
                 Using File As New System.IO.FileStream(Me.SaveFileDialog1.FileName, System.IO.FileMode.Create, System.IO.FileAccess.Write), Writer As New System.IO.StreamWriter(File)
                     Writer.Write(Me.TextBox1.Text)
-                    Writer.Close()
                 End Using
                 MsgBox(ControlChars.Quote & Me.SaveFileDialog1.FileName & ControlChars.Quote & " has been Saved.", , "Save .Bat File")
                 ' Run and Edit use SaveFileDialog1.FileName, so they are enabled only after a save
